@@ -11,6 +11,23 @@ namespace StrokeReaderLib
     [System.Runtime.InteropServices.ClassInterface((short)0)]
     public class StrokeReaderClass : _DStrokeReader, StrokeReader, _DStrokeReaderEvents_Event
     {
+        public virtual extern event _DStrokeReaderEvents_CommEventEventHandler CommEvent;
+
+        [System.Runtime.InteropServices.DispId(1)]
+        public virtual extern string PortsAvailable { get; }
+
+        [System.Runtime.InteropServices.DispId(2)]
+        public virtual extern int Port { get; set; }
+
+        [System.Runtime.InteropServices.DispId(3)]
+        public virtual extern int BaudRate { get; set; }
+
+        [System.Runtime.InteropServices.DispId(4)]
+        public virtual extern DataMode DataMode { get; set; }
+
+        [System.Runtime.InteropServices.DispId(5)]
+        public virtual extern bool Connected { get; set; }
+
         /// <summary>
         /// These DispIds must equal those in _DStrokeReader because calls are dispatched by ID. The
         /// data argument travels as a VARIANT.

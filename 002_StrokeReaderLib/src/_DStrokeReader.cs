@@ -11,6 +11,27 @@ namespace StrokeReaderLib
     public interface _DStrokeReader
     {
         /// <summary>
+        /// The ports found, as a comma-separated list of port numbers.
+        /// </summary>
+        [System.Runtime.InteropServices.DispId(1)]
+        string PortsAvailable { get; }
+
+        [System.Runtime.InteropServices.DispId(2)]
+        int Port { get; set; }
+
+        [System.Runtime.InteropServices.DispId(3)]
+        int BaudRate { get; set; }
+
+        [System.Runtime.InteropServices.DispId(4)]
+        DataMode DataMode { get; set; }
+
+        /// <summary>
+        /// Setting it opens or closes the port; the control answers with EVT_CONNECT or EVT_DISCONNECT.
+        /// </summary>
+        [System.Runtime.InteropServices.DispId(5)]
+        bool Connected { get; set; }
+
+        /// <summary>
         /// Send returns the control's int result unchanged, and data is marshalled as a VARIANT.
         /// </summary>
         [System.Runtime.InteropServices.DispId(40)]

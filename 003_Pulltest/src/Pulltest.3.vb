@@ -315,22 +315,22 @@ Partial Public Class Pulltest
         Dim data As String
 
         Select Case e.evt
-            Case Is = StrokeReaderLib.Event.evtData
+            Case Is = StrokeReaderLib.Event.EVT_DATA
                 ' Received data is parsed only in rawStrings mode. In any other mode the data
                 ' events are ignored.
-                If AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.rawStrings Then  'rawStrings=1
+                If AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.TEXT Then  'rawStrings=1
                     data = e.data
                     DisplayString(data)
                     ParseString(data)
                 End If
 
-            Case Is = StrokeReaderLib.Event.evtConnected
+            Case Is = StrokeReaderLib.Event.EVT_CONNECT
 
                 txtData.Text = "COM" & cboCOMs.Text & " CONNECTED" & vbCrLf
                 lblMessage.ForeColor = Color.DarkGreen 'Color
                 lblMessage.Text = "COM" & cboCOMs.Text & " CONNECTED" ' Message
 
-            Case Is = StrokeReaderLib.Event.evtDisconnected
+            Case Is = StrokeReaderLib.Event.EVT_DISCONNECT
                 txtData.Text = "COM" & cboCOMs.Text & " DISCONNECTED" & vbCrLf
                 lblMessage.ForeColor = Color.Red 'Color
                 lblMessage.Text = "COM" & cboCOMs.Text & " DISCONNECTED" ' Message
@@ -354,7 +354,7 @@ Partial Public Class Pulltest
 
         AxStrokeReader1.Port = Val(cboCOMs.Text)
         AxStrokeReader1.BaudRate = 9600
-        AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.rawStrings ' = 1
+        AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.TEXT ' = 1
         AxStrokeReader1.Connected = True
 
         ' Choosing a port restarts the time origin, clears all plotted series and resets every
@@ -391,7 +391,7 @@ Partial Public Class Pulltest
         'record in table equal to last record filled in on the grid in other tab then load
         'existing records into boxes.
 
-        Dim builder As New OleDb.OleDbCommandBuilder(da)
+        Dim builder As New SqliteCommandBuilder(da)
         Dim myRow As DataRow
 
         ' With no rows loaded there is nothing to search, so the Find lookup is skipped and the
@@ -421,10 +421,10 @@ Partial Public Class Pulltest
             ' AutoID, which the folder path is built from.
             NavigateRecords()
 
-            If System.IO.Directory.Exists(ypdocs & "\" & TestName & " ID_" & AutoID) Then
+            If System.IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) Then
 
             Else
-                System.IO.Directory.CreateDirectory(ypdocs & "\" & TestName & " ID_" & AutoID)
+                System.IO.Directory.CreateDirectory(lanrozo & "\" & TestName & " ID_" & AutoID)
 
             End If
 
@@ -454,10 +454,10 @@ Partial Public Class Pulltest
                 lblNav.Text = MaxRows & " of " & MaxRows
                 inc = MaxRows - 1
                 NavigateRecords()
-                If System.IO.Directory.Exists(ypdocs & "\" & TestName & " ID_" & AutoID) Then
+                If System.IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) Then
 
                 Else
-                    System.IO.Directory.CreateDirectory(ypdocs & "\" & TestName & " ID_" & AutoID)
+                    System.IO.Directory.CreateDirectory(lanrozo & "\" & TestName & " ID_" & AutoID)
 
                 End If
 
@@ -527,22 +527,22 @@ Partial Public Class Pulltest
         Dim Filename As String
         Try
             ' Determine whether the data folder exists.
-            If Directory.Exists(ypdocs) Then
+            If Directory.Exists(lanrozo) Then
             Else
                 ' Try to create the data folder.
-                Directory.CreateDirectory(ypdocs)
+                Directory.CreateDirectory(lanrozo)
 
             End If
 
-            If Directory.Exists(ypdocs & "\" & TestName & " ID_" & AutoID) Then
+            If Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) Then
             Else
 
                 ' Try to create the test folder.
-                Directory.CreateDirectory(ypdocs & "\" & TestName & " ID_" & AutoID)
+                Directory.CreateDirectory(lanrozo & "\" & TestName & " ID_" & AutoID)
 
             End If
 
-            Filename = ypdocs & "foldernamename of file"
+            Filename = lanrozo & "\" & TestName & " ID_" & AutoID & "\Test" & NumTests + 1 & ".txt"
             If File.Exists(Filename) Then
 
                 ' Create or append to file
@@ -557,6 +557,15 @@ Partial Public Class Pulltest
         Catch ex As Exception
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Appends one line to the open test file: reading number, displacement (mm), load (tonnes) and
+    ''' seconds since StartTime, as OpenTexts and OpenTexts2 read it.
+    ''' </summary>
+    Private Sub SavePoints()
+        NumReading = NumReading + 1
+        streamWriter.WriteLine(NumReading & "," & Dpoint & "," & Lpoint & "," & (Now - StartTime).TotalSeconds)
     End Sub
 
     Private Sub BtnViewData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewData.Click
@@ -598,7 +607,7 @@ Partial Public Class Pulltest
 
                 ' The document is saved into the series folder made by AddNewSeries and
                 ' CheckDataFolders, and its name begins with TestDate as converted to text.
-                objWord.ActiveDocument.SaveAs(ypdocs & "\" & TestName & " ID_" & AutoID & _
+                objWord.ActiveDocument.SaveAs(lanrozo & "\" & TestName & " ID_" & AutoID & _
                     "\" & TestDate & " " & TestName)
 
             End With
@@ -610,11 +619,11 @@ Partial Public Class Pulltest
     End Sub
 
     Private Sub btnOpenFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFolder.Click
-        System.Diagnostics.Process.Start(ypdocs & "\" & TestName & " ID_" & AutoID)
+        System.Diagnostics.Process.Start(lanrozo & "\" & TestName & " ID_" & AutoID)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        System.Diagnostics.Process.Start(ypdocs)
+        System.Diagnostics.Process.Start(lanrozo)
     End Sub
 
 

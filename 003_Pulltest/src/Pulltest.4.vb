@@ -12,7 +12,7 @@ Partial Public Class Pulltest
         ' gives 0.
         AxStrokeReader1.Port = Val(cboCOMs.Text)
         AxStrokeReader1.BaudRate = 9600
-        AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.strInMillimetres
+        AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.BINARY
         AxStrokeReader1.Connected = True
         StartTime = Now()
         elapsedT = 0

@@ -183,7 +183,7 @@ Partial Public Class Pulltest
     ''' The connection is created with the form but not opened here; its connection string has to be
     ''' set before any open.
     ''' </summary>
-    Dim con As New OleDb.OleDbConnection
+    Dim con As New SqliteConnection
     Dim dbProvider As String
     Dim dbSource As String
     ''' <summary>
@@ -191,7 +191,7 @@ Partial Public Class Pulltest
     ''' or cleared.
     ''' </summary>
     Dim ds As New DataSet
-    Dim da As OleDb.OleDbDataAdapter
+    Dim da As SqliteDataAdapter
     Dim sql As String
     Dim MaxRows As Integer
     Dim yppath As String

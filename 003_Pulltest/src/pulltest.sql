@@ -1,0 +1,7 @@
+CREATE TABLE tests (
+    SeriesName TEXT PRIMARY KEY,
+    IDnumber INTEGER,
+    Notes TEXT,
+    NumTests INTEGER,
+    TestDate DATETIME
+);
