@@ -125,7 +125,9 @@ Namespace TeeChart
         End Sub
 
         Public Sub SaveToJPEGFile(ByVal FileName As String)
-            chart.Picture().Save(FileName, ImageFormat.Jpeg)
+            Using file As New IO.FileStream(FileName, IO.FileMode.Create)
+                chart.Picture().Save(file, ImageFormat.Jpeg)
+            End Using
         End Sub
     End Class
 

@@ -142,7 +142,7 @@ Partial Public Class Pulltest
                 Dpoint = Disp2
             Case "Average"
                 Dpoint = (Disp1 + Disp2) / 2
-            Case "Difference(1 - 2)"
+            Case "Difference (1-2)"
                 Dpoint = Disp1 - Disp2
             ' Both "Both1" and "Both2" plot displacement 1 only.
             Case "Both1"
@@ -508,12 +508,12 @@ Partial Public Class Pulltest
 
         'load selected record into memory variables and boxes
         TestName = ds.Tables("tests").Rows.Item(inc).Item(0)
-        TestDate = ds.Tables("tests").Rows.Item(inc).Item(4)
+        TestDate = Format(ds.Tables("tests").Rows.Item(inc).Item(4), "yyyy-MM-dd")
         NumTests = ds.Tables("tests").Rows.Item(inc).Item(3)
         AutoID = ds.Tables("tests").Rows.Item(inc).Item(1)
 
         Me.cboExistingSeries.Text = ds.Tables("tests").Rows.Item(inc).Item(0)
-        Me.txttestdate.Text = ds.Tables("tests").Rows.Item(inc).Item(4)
+        Me.txttestdate.Value = ds.Tables("tests").Rows.Item(inc).Item(4)
         Me.txtnumtests.Text = ds.Tables("tests").Rows.Item(inc).Item(3)
         Me.txtnumtests2.Text = ds.Tables("tests").Rows.Item(inc).Item(3)
         Me.txtnotes.Text = ds.Tables("tests").Rows.Item(inc).Item(2)
@@ -572,8 +572,37 @@ Partial Public Class Pulltest
         ReportGrid.ShowDialog()
     End Sub
 
-    Private Sub btnExportGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportGraph.Click
+    Private Sub btnViewData2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewData2.Click
+        ReportGrid2.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the report chart as a JPG in the series folder, named as the Word and Excel exports are.
+    ''' </summary>
+    Private Sub btnExportJPG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportJPG.Click, btnTimeReportPic.Click
+        Dim file As String = lanrozo & "\" & TestName & " ID_" & AutoID & "\" & TestDate & " " & TestName
+        Try
+            If sender Is btnTimeReportPic Then
+                ChartRtime.Export.SaveToJPEGFile(file & " with Time.jpg")
+            Else
+                ChartR.Export.SaveToJPEGFile(file & ".jpg")
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Loadcells.ShowDialog()
+    End Sub
+
+    Private Sub btnExportGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportGraph.Click, btnExportTimeGraph.Click
         Dim objWord As Object
+        Dim chart As AxTeeChart.AxTChart = ChartR, suffix As String = ""
+        If sender Is btnExportTimeGraph Then
+            chart = ChartRtime
+            suffix = " with Time"
+        End If
         Try
 
             ' Late binding through Object means Word must be installed and registered. A failure
@@ -595,7 +624,7 @@ Partial Public Class Pulltest
                 ' Clearing the clipboard first means ContainsImage can only be true for the chart
                 ' bitmap copied on the next line.
                 System.Windows.Forms.Clipboard.Clear()
-                ChartR.Export.CopyToClipboardBitmap()
+                chart.Export.CopyToClipboardBitmap()
 
                 Dim clipImage As System.Drawing.Image
                 If My.Computer.Clipboard.ContainsImage Then 'paste pic of chart below any existing information, e.g. typed details above
@@ -608,7 +637,7 @@ Partial Public Class Pulltest
                 ' The document is saved into the series folder made by AddNewSeries and
                 ' CheckDataFolders, and its name begins with TestDate as converted to text.
                 objWord.ActiveDocument.SaveAs(lanrozo & "\" & TestName & " ID_" & AutoID & _
-                    "\" & TestDate & " " & TestName)
+                    "\" & TestDate & " " & TestName & suffix)
 
             End With
 
@@ -618,7 +647,7 @@ Partial Public Class Pulltest
         End Try
     End Sub
 
-    Private Sub btnOpenFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFolder.Click
+    Private Sub btnOpenFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFolder.Click, Button7.Click
         System.Diagnostics.Process.Start(lanrozo & "\" & TestName & " ID_" & AutoID)
     End Sub
 

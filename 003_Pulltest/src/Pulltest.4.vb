@@ -52,4 +52,72 @@ Partial Public Class Pulltest
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Opens the next test's file of the current series and records into it.
+    ''' </summary>
+    Private Sub btnStartTest_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnStartTest.Click
+        CheckDataFolders()
+        NumReading = 0
+        TestRunning = True
+        btnStartTest.Enabled = False
+        btnStopTest.Enabled = True
+        Timer1.Start()
+        Timer2.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Closes the test file and counts the test into the series, saved through the adapter.
+    ''' </summary>
+    Private Sub btnStopTest_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnStopTest.Click
+        Dim builder As New SqliteCommandBuilder(da)
+        TestRunning = False
+        streamWriter.Close()
+        NumTests = NumTests + 1
+        ds.Tables("tests").Rows(inc).Item(3) = NumTests
+        da.Update(ds, "tests")
+        txtnumtests.Text = NumTests
+        txtnumtests2.Text = NumTests
+        btnStartTest.Enabled = True
+        btnStopTest.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' The present readings become the zeros that Datastream takes off.
+    ''' </summary>
+    Private Sub btnZeroLoad_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnZeroLoad.Click
+        LoadZero = LoadZero + LoadmV
+        PressureZero = PressureZero + Pressure
+    End Sub
+
+    Private Sub btnZeroDisp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnZeroDisp.Click
+        DispZero1 = DispZero1 + Disp1
+        DispZero2 = DispZero2 + Disp2
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        If TestRunning Then
+            lblWhatTest.Text = "Recording Test " & NumTests + 1 & " of " & TestName
+        Else
+            lblWhatTest.Text = ""
+            Timer1.Stop()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves one line each chosen interval while a test records; "All Incoming" is saved by Datastream.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer2.Tick
+        Static secs As Integer
+        If TestRunning And cboSaveInt.Text <> "All Incoming" Then
+            secs = secs + 1
+            If secs >= Val(cboSaveInt.Text) Then
+                secs = 0
+                SavePoints()
+            End If
+        Else
+            secs = 0
+            Timer2.Stop()
+        End If
+    End Sub
+
 End Class
