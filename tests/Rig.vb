@@ -3,7 +3,7 @@ Imports System.Threading
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' Runs a test on a thread of its own, where the program's default forms are new, over an empty
+''' Runs a test on the UI thread with new default forms of the program, over an empty
 ''' data folder, a database made from the schema, no saved preferences and a folder of simulated
 ''' ports. Each message box that comes up is closed and its text kept; other dialogs are handed to
 ''' OnDialog, then closed.
@@ -17,9 +17,29 @@ Public Class Rig
     Private ReadOnly handled As New HashSet(Of Form)
     Private socat As Process
 
+    Private Shared ReadOnly work As New Concurrent.BlockingCollection(Of Action)
+
+    ''' <summary>
+    ''' One thread runs every test: Mono's WinForms posts to the thread that first made a control.
+    ''' </summary>
+    Private Shared ReadOnly ui As Thread = StartUi()
+
+    Private Shared Function StartUi() As Thread
+        Dim worker As New Thread(Sub()
+                                     For Each job As Action In work.GetConsumingEnumerable()
+                                         job()
+                                     Next
+                                 End Sub)
+        worker.IsBackground = True
+        worker.SetApartmentState(ApartmentState.STA)
+        worker.Start()
+        Return worker
+    End Function
+
     Public Shared Sub Run(ByVal test As Action(Of Rig))
         Dim failure As Exception = Nothing
-        Dim worker As New Thread(
+        Dim finished As New ManualResetEventSlim
+        work.Add(
             Sub()
                 Dim rig As Rig = Nothing
                 Dim closer As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -31,16 +51,15 @@ Public Class Rig
                 Catch ex As Exception
                     failure = ex
                 Finally
-                    closer.Stop()
+                    closer.Dispose()
                     If rig IsNot Nothing Then
                         rig.Unplug()
                         rig.Main.Dispose()
                     End If
+                    finished.Set()
                 End Try
             End Sub)
-        worker.SetApartmentState(ApartmentState.STA)
-        worker.Start()
-        If Not worker.Join(120000) Then Throw New TimeoutException("the test did not end")
+        If Not finished.Wait(120000) Then Throw New TimeoutException("the test did not end")
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -135,7 +154,7 @@ Public Class Rig
 
     Public Sub Unplug()
         If socat IsNot Nothing AndAlso Not socat.HasExited Then
-            socat.Kill()
+            Process.Start("kill", socat.Id.ToString()).WaitForExit()
             socat.WaitForExit()
         End If
     End Sub
