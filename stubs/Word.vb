@@ -63,10 +63,12 @@ Namespace Word
         End Sub
 
         ''' <summary>
-        ''' Pastes the picture on the clipboard, kept as PNG in the RTF.
+        ''' Pastes the picture on the clipboard, kept as PNG in the RTF. Mono's X11 clipboard doesn't hand
+        ''' pictures back, so under Mono there is none to paste.
         ''' </summary>
         Public Sub Paste()
             Dim picture As Image = Clipboard.GetImage()
+            If picture Is Nothing Then Return
             Dim png As New MemoryStream
             picture.Save(png, Imaging.ImageFormat.Png)
             app.ActiveDocument.Body.Append("{\pict\pngblip\picw" & picture.Width & "\pich" & picture.Height & " " & BitConverter.ToString(png.ToArray()).Replace("-", "") & "}")

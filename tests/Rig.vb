@@ -165,10 +165,15 @@ Public Class Rig
             Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text IsNot Nothing Then
                 Messages.Add(text.GetValue(f))
-            ElseIf OnDialog IsNot Nothing Then
-                OnDialog(f)
+                f.Close()
+            Else
+                ' Acted on from the dialog's own loop, so message boxes it opens are closed too.
+                Dim dialog As Form = f
+                f.BeginInvoke(New Action(Sub()
+                                             If OnDialog IsNot Nothing Then OnDialog(dialog)
+                                             dialog.Close()
+                                         End Sub))
             End If
-            f.Close()
         Next
     End Sub
 End Class
