@@ -185,16 +185,16 @@ Namespace AxTeeChart
         End Sub
 
         Private Sub Draw(ByVal g As Graphics)
-            Dim plot As New Rectangle(60, 30, Width - 200, Height - 70)
+            Dim plot As New Rectangle(60, 44, Width - 270, Height - 84)
             If plot.Width < 10 OrElse plot.Height < 10 Then Return
-            g.DrawString(String.Join(" ", Header.Text), Font, Brushes.Black, 60, 8)
+            g.DrawString(String.Join(" ", Header.Text), Font, Brushes.Black, plot.Left + plot.Width \ 2 - 60, 4)
             g.DrawRectangle(Pens.Black, plot)
             g.DrawString(Axis.Bottom.Title.Caption, Font, Brushes.Black, plot.Left + plot.Width \ 2 - 40, plot.Bottom + 20)
             g.DrawString(Axis.Left.Title.Caption, Font, Brushes.Black, 2, plot.Top - 18)
             g.DrawString(Axis.Right.Title.Caption, Font, Brushes.Black, plot.Right - 60, plot.Top - 18)
-            DrawScale(g, Axis.Bottom, plot.Left, plot.Bottom + 4, True)
-            DrawScale(g, Axis.Left, 2, plot.Bottom - 6, False)
-            DrawScale(g, Axis.Right, plot.Right + 4, plot.Bottom - 6, False)
+            DrawScale(g, Axis.Bottom, plot.Left, plot.Bottom + 4, plot.Width, True)
+            DrawScale(g, Axis.Left, 2, plot.Bottom - 6, plot.Height, False)
+            If AllSeries.Exists(Function(s) s.VerticalAxis = TeeChart.EVerticalAxis.aRightAxis) Then DrawScale(g, Axis.Right, plot.Right + 4, plot.Bottom - 6, plot.Height, False)
             Dim legendY As Integer = plot.Top
             For i As Integer = 0 To AllSeries.Count - 1
                 Dim s As TeeChart.Series = AllSeries(i)
@@ -208,8 +208,8 @@ Namespace AxTeeChart
                 If pts.Count > 1 Then g.DrawLines(pen, pts.ToArray())
                 g.ResetClip()
                 If s.ShowInLegend Then
-                    g.DrawLine(pen, plot.Right + 70, legendY + 7, plot.Right + 90, legendY + 7)
-                    g.DrawString(s.Title, Font, Brushes.Black, plot.Right + 92, legendY)
+                    g.DrawLine(pen, plot.Right + 66, legendY + 7, plot.Right + 80, legendY + 7)
+                    g.DrawString(s.Title, Font, Brushes.Black, plot.Right + 82, legendY)
                     legendY += 16
                 End If
             Next
@@ -223,8 +223,7 @@ Namespace AxTeeChart
         ''' <summary>
         ''' Labels an axis at its minimum and maximum, and at each Increment between them.
         ''' </summary>
-        Private Sub DrawScale(ByVal g As Graphics, ByVal a As TeeChart.Axis, ByVal x As Integer, ByVal y As Integer, ByVal horizontal As Boolean)
-            Dim length As Integer = If(horizontal, Width - 200, Height - 70)
+        Private Sub DrawScale(ByVal g As Graphics, ByVal a As TeeChart.Axis, ByVal x As Integer, ByVal y As Integer, ByVal length As Integer, ByVal horizontal As Boolean)
             Dim stepValue As Double = If(a.Increment > 0 AndAlso (a.Maximum - a.Minimum) / a.Increment <= 20, a.Increment, (a.Maximum - a.Minimum) / 5)
             Dim v As Double = a.Minimum
             Do
