@@ -63,19 +63,19 @@ Namespace TeeChart
             Me.side = side
         End Sub
 
+        Private Function Data() As IEnumerable(Of Double)
+            Return chart.AllSeries.Where(side).SelectMany(values)
+        End Function
+
         Public ReadOnly Property Minimum() As Double
             Get
-                If Not automatic Then Return fixedMin
-                Dim all = chart.AllSeries.Where(side).SelectMany(values)
-                Return If(all.Any(), all.Min(), 0)
+                Return If(automatic, If(Data().Any(), Data().Min(), 0), fixedMin)
             End Get
         End Property
 
         Public ReadOnly Property Maximum() As Double
             Get
-                If Not automatic Then Return fixedMax
-                Dim all = chart.AllSeries.Where(side).SelectMany(values)
-                Return If(all.Any(), all.Max(), 0)
+                Return If(automatic, If(Data().Any(), Data().Max(), 0), fixedMax)
             End Get
         End Property
 

@@ -4,13 +4,20 @@
 Public Class StreamTests
 
     ''' <summary>
-    ''' Starts the program with load cell 1 set to 10 t per V/V at 2 mV/V, and picks port 3.
+    ''' Starts the program with load cell 1 of 22040 lbs span at 2 mV/V.
     ''' </summary>
-    Private Shared Sub Connect(ByVal r As Rig)
-        r.Plug(3)
+    Private Shared Sub StartWithLoadCell(ByVal r As Rig)
         r.Start()
         r.Main.txtL1span.Text = "22040"
         r.Main.txtL1calcoeff.Text = "2"
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program with a logger on port 3 and picks it.
+    ''' </summary>
+    Private Shared Sub Connect(ByVal r As Rig)
+        r.Plug(3)
+        StartWithLoadCell(r)
         r.Main.cboCOMs.SelectedIndex = 0
         r.Pump(Function() r.Main.lblMessage.Text = "COM3 CONNECTED")
     End Sub
@@ -135,9 +142,7 @@ Public Class StreamTests
     <Fact>
     Public Sub UnitsChangeTheReadouts()
         Rig.Run(Sub(r)
-                    r.Start()
-                    r.Main.txtL1span.Text = "22040"
-                    r.Main.txtL1calcoeff.Text = "2"
+                    StartWithLoadCell(r)
                     Dim expected As New Dictionary(Of String, String) From {
                         {"All Metric", "64.15 6.0"}, {"All Imperial", "2.53 6.61"},
                         {"Metric Disp, Imperial Load", "64.15 6.61"}, {"Imperial Disp, Metric Load", "2.53 6.0"}}
@@ -175,9 +180,7 @@ Public Class StreamTests
     <Fact>
     Public Sub LoadCellsAndThePressureCell()
         Rig.Run(Sub(r)
-                    r.Start()
-                    r.Main.txtL1span.Text = "22040"
-                    r.Main.txtL1calcoeff.Text = "2"
+                    StartWithLoadCell(r)
                     r.Main.txtL2span.Text = "44080"
                     r.Main.txtL2calcoeff.Text = "4"
                     r.Main.txtArea.Text = "1"
@@ -193,9 +196,7 @@ Public Class StreamTests
     <Fact>
     Public Sub ParseStringCutsEachLineOutOfWhatArrives()
         Rig.Run(Sub(r)
-                    r.Start()
-                    r.Main.txtL1span.Text = "22040"
-                    r.Main.txtL1calcoeff.Text = "2"
+                    StartWithLoadCell(r)
                     r.CallPrivate("ParseString", "noise A: 1,2500,2600,2500,1200" & vbCrLf)
                     Assert.Equal("64.15", r.Main.txtD1.Text)
                     r.CallPrivate("ParseString", "B: 2,2980,2600,2500,1400")
