@@ -65,7 +65,8 @@ Public Class StrokeReaderCtrl
     ''' Reads until the device goes away or the port is closed. In TEXT mode each received line is
     ''' one event, its line end kept; in the other modes each chunk read is one event of bytes.
     ''' </summary>
-    Private Sub Read(ByVal source As Object)
+    Private Sub Read(ByVal state As Object)
+        Dim source As FileStream = state
         Dim buffer(255) As Byte
         Dim line As String = ""
         Try
