@@ -4,6 +4,7 @@
 Imports System.Collections.Generic
 Imports System.IO
 Imports System.Threading
+Imports Mono.Unix.Native
 Imports StrokeReaderLib
 
 <System.Runtime.InteropServices.ProgId("StrokeReader.StrokeReaderCtrl.1")>
@@ -62,17 +63,23 @@ Public Class StrokeReaderCtrl
     End Property
 
     ''' <summary>
-    ''' Reads until the device goes away or the port is closed. In TEXT mode each received line is
-    ''' one event, its line end kept; in the other modes each chunk read is one event of bytes.
+    ''' Reads until the device goes away or the port is closed or reopened. In TEXT mode each received
+    ''' line is one event, its line end kept; in the other modes each chunk read is one event of bytes.
     ''' </summary>
     Private Sub Read(ByVal state As Object)
         Dim source As FileStream = state
         Dim buffer(255) As Byte
         Dim line As String = ""
+        Dim waiting() As Pollfd = {New Pollfd With {.fd = source.SafeFileHandle.DangerousGetHandle().ToInt32(), .events = PollEvents.POLLIN}}
         Try
             Do
+                ' A read blocks until data comes, even when the port is closed meanwhile; so wait for
+                ' data a little at a time, and leave a port that is closed meanwhile unread.
+                Do While Syscall.poll(waiting, 100) < 1 AndAlso source Is stream
+                Loop
+                If source IsNot stream Then Exit Do
                 Dim count As Integer = source.Read(buffer, 0, buffer.Length)
-                If count = 0 OrElse source IsNot stream Then Exit Do
+                If count = 0 Then Exit Do
                 If DataMode = DataMode.TEXT Then
                     line &= System.Text.Encoding.ASCII.GetString(buffer, 0, count)
                     Dim cut As Integer = line.IndexOf(vbLf)
@@ -88,7 +95,7 @@ Public Class StrokeReaderCtrl
                 End If
             Loop
         Catch ex As IOException
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception When source IsNot stream
         End Try
         If Interlocked.CompareExchange(stream, Nothing, source) Is source Then
             source.Close()

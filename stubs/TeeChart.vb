@@ -46,7 +46,7 @@ Namespace TeeChart
     End Class
 
     ''' <summary>
-    ''' An automatic axis spans the values of the series on it; SetMinMax and Scroll fix its range.
+    ''' An automatic axis spans the finite values of the series on it; SetMinMax and Scroll fix its range.
     ''' </summary>
     Public Class Axis
         Private ReadOnly chart As AxTeeChart.AxTChart
@@ -64,7 +64,7 @@ Namespace TeeChart
         End Sub
 
         Private Function Data() As IEnumerable(Of Double)
-            Return chart.AllSeries.Where(side).SelectMany(values)
+            Return chart.AllSeries.Where(side).SelectMany(values).Where(AddressOf AxTeeChart.AxTChart.Finite)
         End Function
 
         Public ReadOnly Property Minimum() As Double
@@ -202,7 +202,7 @@ Namespace AxTeeChart
                 Dim v As TeeChart.Axis = If(s.VerticalAxis = TeeChart.EVerticalAxis.aRightAxis, Axis.Right, Axis.Left)
                 Dim pts As New List(Of PointF)
                 For k As Integer = 0 To s.X.Count - 1
-                    pts.Add(New PointF(Scale(s.X(k), Axis.Bottom, plot.Left, plot.Width), Scale(s.Y(k), v, plot.Bottom, -plot.Height)))
+                    If Finite(s.X(k)) AndAlso Finite(s.Y(k)) Then pts.Add(New PointF(Scale(s.X(k), Axis.Bottom, plot.Left, plot.Width), Scale(s.Y(k), v, plot.Bottom, -plot.Height)))
                 Next
                 g.SetClip(plot)
                 If pts.Count > 1 Then g.DrawLines(pen, pts.ToArray())
@@ -214,6 +214,10 @@ Namespace AxTeeChart
                 End If
             Next
         End Sub
+
+        Friend Shared Function Finite(ByVal value As Double) As Boolean
+            Return Not Double.IsNaN(value) AndAlso Not Double.IsInfinity(value)
+        End Function
 
         Private Shared Function Scale(ByVal value As Double, ByVal a As TeeChart.Axis, ByVal start As Integer, ByVal length As Integer) As Single
             Dim span As Double = If(a.Maximum > a.Minimum, a.Maximum - a.Minimum, 1)

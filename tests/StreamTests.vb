@@ -52,6 +52,23 @@ Public Class StreamTests
     End Sub
 
     <Fact>
+    Public Sub AReadingWithTheLoadCellBoxesEmptyStillPaints()
+        Rig.Run(Sub(r)
+                    r.Plug(3)
+                    r.Start()
+                    r.Main.cboCOMs.SelectedIndex = 0
+                    r.Pump(Function() r.Main.lblMessage.Text = "COM3 CONNECTED")
+                    Reading(r, "A: 1,2500,2600,2500,1200")
+                    Dim chart As AxTeeChart.AxTChart = r.Main.Chart1
+                    Dim paint As New Threading.Thread(Sub() chart.DrawToBitmap(New Bitmap(600, 400), New Rectangle(0, 0, 600, 400)))
+                    paint.IsBackground = True
+                    paint.Start()
+                    Assert.True(paint.Join(5000), "Chart1 did not paint")
+                    Reading(r, "A: 2,2500,2600,2500,1200")
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ZeroLoadAndZeroDispBringTheReadoutsToZero()
         Rig.Run(Sub(r)
                     Connect(r)
@@ -113,9 +130,14 @@ Public Class StreamTests
     End Sub
 
     <Fact>
-    Public Sub UnpluggingOrClosingThePortShowsDisconnected()
+    Public Sub ReopeningUnpluggingOrClosingThePort()
         Rig.Run(Sub(r)
                     Connect(r)
+                    ' Open COM while connected reopens the port, which reads on.
+                    Rig.Click(r.Main.btnOpenCom)
+                    r.Send(3, "A: 1,2500,2600,2500,1200" & vbCrLf)
+                    Rig.Raise(r.Main.cboCOMs, "OnSelectedIndexChanged")
+                    Reading(r, "A: 2,2500,2600,2500,1200")
                     r.Main.TestRunning = True
                     r.Unplug()
                     r.Pump(Function() r.Main.lblMessage.Text = "COM3 DISCONNECTED")
