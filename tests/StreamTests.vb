@@ -13,11 +13,11 @@ Public Class StreamTests
     End Sub
 
     ''' <summary>
-    ''' Starts the program with a logger on port 3 and picks it.
+    ''' Starts the program with a logger on port 3, with load cell 1 set unless told not to, and picks it.
     ''' </summary>
-    Private Shared Sub Connect(ByVal r As Rig)
+    Private Shared Sub Connect(ByVal r As Rig, Optional ByVal loadCell As Boolean = True)
         r.Plug(3)
-        StartWithLoadCell(r)
+        If loadCell Then StartWithLoadCell(r) Else r.Start()
         r.Main.cboCOMs.SelectedIndex = 0
         r.Pump(Function() r.Main.lblMessage.Text = "COM3 CONNECTED")
     End Sub
@@ -54,10 +54,7 @@ Public Class StreamTests
     <Fact>
     Public Sub AReadingWithTheLoadCellBoxesEmptyStillPaints()
         Rig.Run(Sub(r)
-                    r.Plug(3)
-                    r.Start()
-                    r.Main.cboCOMs.SelectedIndex = 0
-                    r.Pump(Function() r.Main.lblMessage.Text = "COM3 CONNECTED")
+                    Connect(r, loadCell:=False)
                     Reading(r, "A: 1,2500,2600,2500,1200")
                     Dim chart As AxTeeChart.AxTChart = r.Main.Chart1
                     Dim paint As New Threading.Thread(Sub() chart.DrawToBitmap(New Bitmap(600, 400), New Rectangle(0, 0, 600, 400)))
