@@ -34,6 +34,9 @@ Public Class ReportTests
                     Assert.Equal(4.0, r.Main.ChartR.Axis.Left.Maximum)
                     Assert.Equal({True, True, False}, {0, 1, 2}.Select(Function(i) r.Main.ChartR.Series(i).ShowInLegend))
                     Assert.Equal({"2026-12-16 Bolt"}, r.Main.ChartR.Header.Text)
+                    ' A second load reads the series anew into the same table.
+                    Module1.OpenTexts()
+                    Assert.Empty(r.Messages)
                     Dim shown As String = Nothing
                     r.OnDialog = Sub(f)
                                      Dim grid As ReportGrid = f
@@ -58,6 +61,8 @@ Public Class ReportTests
                     Assert.Equal(0.2, r.Main.ChartRtime.Axis.Bottom.Maximum)
                     Assert.Equal(4.0, r.Main.ChartRtime.Axis.Left.Maximum)
                     Assert.Equal(5.0, r.Main.ChartRtime.Axis.Right.Maximum)
+                    Module1.OpenTexts2()
+                    Assert.Empty(r.Messages)
                     Dim shown As String = Nothing
                     r.OnDialog = Sub(f)
                                      Dim grid As ReportGrid2 = f

@@ -222,6 +222,10 @@ Public Class StreamTests
                     Assert.Equal("64.15", r.Main.txtD1.Text)
                     r.CallPrivate("ParseString", "C: 3,2980,2600,2500,1400" & vbCrLf)
                     Assert.Equal("76.98", r.Main.txtD1.Text)
+                    ' A reading whose line break comes in the next chunk.
+                    r.CallPrivate("ParseString", "D: 4,2500,2600,2500,1200")
+                    r.CallPrivate("ParseString", vbCrLf)
+                    Assert.Equal("64.15", r.Main.txtD1.Text)
                 End Sub)
     End Sub
 End Class

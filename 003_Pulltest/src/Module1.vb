@@ -42,7 +42,7 @@ Module Module1
     Public Sub OpenTexts()
         Dim PullDir As String
         Dim i As Integer
-        Dim file As StreamReader
+        Dim file As StreamReader = Nothing
         Dim j As Integer
         Dim stringArray() As String
         Dim Line As String
@@ -63,8 +63,8 @@ Module Module1
                 Pulltest.BtnViewData.Enabled = True
             End If
 
-            ' Removes rows left from the previous load before new ones are read.
-            dtt1.Clear()
+            ' Removes rows and columns left from the previous load before new ones are read.
+            dtt1.Reset()
 
             If IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) = True Then
 
@@ -463,6 +463,8 @@ Module Module1
             End If
 
         Catch ex As Exception
+            ' A test file left open by the exception is closed first.
+            If file IsNot Nothing Then file.Close()
             ' The log is written before the message box. If WriteLog itself throws, the exception
             ' leaves this method and the message is not shown.
             WriteLog("Error importing text files to database: " + ex.ToString)
@@ -647,7 +649,7 @@ Module Module1
     Public Sub OpenTexts2()
         Dim PullDir As String
         Dim i As Integer
-        Dim file As StreamReader
+        Dim file As StreamReader = Nothing
         Dim j As Integer
         Dim stringArray() As String
         Dim Line As String
@@ -666,8 +668,8 @@ Module Module1
                 Pulltest.btnViewData2.Enabled = True
             End If
 
-            ' Removes rows left from the previous load before new ones are read.
-            dtt2.Clear()
+            ' Removes rows and columns left from the previous load before new ones are read.
+            dtt2.Reset()
 
             If IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) = True Then
 
@@ -1076,6 +1078,7 @@ Module Module1
             End If
 
         Catch ex As Exception
+            If file IsNot Nothing Then file.Close()
             ' Rows already loaded before the exception stay in dtt2.
             WriteLog("Error importing text files to database for time report: " & ex.ToString)
             MsgBox("Error importing text files to database for time report: " & ex.ToString)

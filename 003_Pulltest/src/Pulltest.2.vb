@@ -21,6 +21,7 @@ Partial Public Class Pulltest
                 Try
                     regkey = Registry.LocalMachine.OpenSubKey(mRegShellPath, False)
                     value = regkey.GetValue("Common Documents")
+                    regkey.Close()
                     mCommonDocs = value
                 Catch ex As Exception
                     ' A missing key makes regkey Nothing, and the GetValue call then throws; both
@@ -218,10 +219,12 @@ Partial Public Class Pulltest
     Private Sub ParseString(ByVal strRec As String)
         If Not strRec = "" Then
             strIncoming = strIncoming & strRec
-            If CBool(InStr(strIncoming, ":")) Then
-                ' Keeps text from two characters after the first colon, e.g. "L: 12.5" & vbCrLf
+            ' Waits until a line break follows the last colon, so a reading that arrives in two
+            ' chunks is cut out whole.
+            If CBool(InStr(strIncoming, ":")) AndAlso CBool(InStr(InStrRev(strIncoming, ":"), strIncoming, vbCrLf)) Then
+                ' Keeps text from two characters after the last colon, e.g. "L: 12.5" & vbCrLf
                 ' becomes "12.5" & vbCrLf.
-                strIncoming = Mid(strIncoming, InStr(strIncoming, ":") + 2)
+                strIncoming = Mid(strIncoming, InStrRev(strIncoming, ":") + 2)
                 If CBool(InStr(strIncoming, vbCrLf)) Then
                     ' Cuts at the vbCrLf position, so the CR is kept and the LF dropped: "12.5" &
                     ' vbCr.

@@ -555,6 +555,9 @@ Partial Public Class Pulltest
             streamWriter = New StreamWriter(fileStream)
 
         Catch ex As Exception
+            ' No file to record into: btnStartTest_Click then starts no test.
+            streamWriter = Nothing
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -57,6 +57,7 @@ Partial Public Class Pulltest
     ''' </summary>
     Private Sub btnStartTest_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnStartTest.Click
         CheckDataFolders()
+        If streamWriter Is Nothing Then Exit Sub
         NumReading = 0
         TestRunning = True
         btnStartTest.Enabled = False

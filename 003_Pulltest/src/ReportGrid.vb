@@ -90,6 +90,8 @@ Public Class ReportGrid
         ' ClipboardCopyMode setting.
         DataGridView1.SelectAll()
 
+        ' An empty grid has no cells to copy, and its Nothing content is not put on the clipboard.
+        If DataGridView1.GetClipboardContent Is Nothing Then Exit Sub
         Clipboard.SetDataObject(DataGridView1.GetClipboardContent)
         MsgBox("Data has been copied to the clipboard" & vbCrLf & "This data can now be pasted into most documents such as Notepad, Word, etc.")
     End Sub

@@ -87,6 +87,8 @@ Public Class ReportGrid2
         ' GetClipboardContent copies only selected cells, so everything is selected first. The
         ' header text is included by the grid's ClipboardCopyMode.
         Me.DataGridView1.SelectAll()
+        ' An empty grid has no cells to copy, and its Nothing content is not put on the clipboard.
+        If Me.DataGridView1.GetClipboardContent() Is Nothing Then Exit Sub
         Clipboard.SetDataObject(Me.DataGridView1.GetClipboardContent())
         MsgBox("Data has been copied to the clipboard" & vbCr & vbLf & "This data can now be pasted into most documents such as Notepad, Word, etc.")
     End Sub
