@@ -91,8 +91,9 @@ Public Class ReportGrid
         DataGridView1.SelectAll()
 
         ' An empty grid has no cells to copy, and its Nothing content is not put on the clipboard.
-        If DataGridView1.GetClipboardContent Is Nothing Then Exit Sub
-        Clipboard.SetDataObject(DataGridView1.GetClipboardContent)
+        Dim content As DataObject = DataGridView1.GetClipboardContent
+        If content Is Nothing Then Exit Sub
+        Clipboard.SetDataObject(content)
         MsgBox("Data has been copied to the clipboard" & vbCrLf & "This data can now be pasted into most documents such as Notepad, Word, etc.")
     End Sub
 

@@ -88,8 +88,9 @@ Public Class ReportGrid2
         ' header text is included by the grid's ClipboardCopyMode.
         Me.DataGridView1.SelectAll()
         ' An empty grid has no cells to copy, and its Nothing content is not put on the clipboard.
-        If Me.DataGridView1.GetClipboardContent() Is Nothing Then Exit Sub
-        Clipboard.SetDataObject(Me.DataGridView1.GetClipboardContent())
+        Dim content As DataObject = Me.DataGridView1.GetClipboardContent()
+        If content Is Nothing Then Exit Sub
+        Clipboard.SetDataObject(content)
         MsgBox("Data has been copied to the clipboard" & vbCr & vbLf & "This data can now be pasted into most documents such as Notepad, Word, etc.")
     End Sub
 
