@@ -9,7 +9,7 @@ Module Module1
     ''' <summary>
     ''' Base folder. Series folders sit directly under it, and WriteLog writes logfile.txt into it.
     ''' </summary>
-    Public lanrozo As String
+    Public DataFolder As String
     Public TestName As String
     Public TestDate As String
     ''' <summary>
@@ -51,8 +51,8 @@ Module Module1
         Try
 
             ' The folder name is TestName, a space, "ID_" and AutoID. For example, TestName "Bolt"
-            ' and AutoID "7" give "<lanrozo>\Bolt ID_7".
-            PullDir = lanrozo & "\" & TestName & " ID_" & AutoID
+            ' and AutoID "7" give "<DataFolder>\Bolt ID_7".
+            PullDir = DataFolder & "\" & TestName & " ID_" & AutoID
 
             ' With zero tests the view button is disabled and no file is read.
             If NumTests = 0 Then
@@ -66,7 +66,7 @@ Module Module1
             ' Removes rows and columns left from the previous load before new ones are read.
             dtt1.Reset()
 
-            If IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) = True Then
+            If IO.Directory.Exists(DataFolder & "\" & TestName & " ID_" & AutoID) = True Then
 
                 If NumTests > 0 Then
                     ' ReadNo is unique. Adding a row whose reading number is already present
@@ -459,7 +459,7 @@ Module Module1
             Else
                 ' The table has already been cleared at this point, so nothing is plotted from an
                 ' earlier load.
-                MsgBox("The directory " & lanrozo & "\" & TestName & " ID_" & AutoID & " does not exist" & vbCrLf & "Please ensure the Series Name and Test Date are correct")
+                MsgBox("The directory " & DataFolder & "\" & TestName & " ID_" & AutoID & " does not exist" & vbCrLf & "Please ensure the Series Name and Test Date are correct")
             End If
 
         Catch ex As Exception
@@ -625,7 +625,7 @@ Module Module1
         Dim strLogPath As String
         Dim LogFile As StreamWriter
 
-        strLogPath = lanrozo
+        strLogPath = DataFolder
         ' Creates the base folder if it is missing, so the first log entry does not fail for that
         ' reason.
         If Directory.Exists(strLogPath) = True Then
@@ -657,7 +657,7 @@ Module Module1
 
         Try
 
-            PullDir = lanrozo & "\" & TestName & " ID_" & AutoID
+            PullDir = DataFolder & "\" & TestName & " ID_" & AutoID
 
             ' With zero tests the view button for the time report is disabled and no file is read.
             If NumTests = 0 Then
@@ -671,7 +671,7 @@ Module Module1
             ' Removes rows and columns left from the previous load before new ones are read.
             dtt2.Reset()
 
-            If IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) = True Then
+            If IO.Directory.Exists(DataFolder & "\" & TestName & " ID_" & AutoID) = True Then
 
                 If NumTests > 0 Then
                     dtt2.Columns.Add(New DataColumn("ReadNo"))
@@ -1074,7 +1074,7 @@ Module Module1
                     MsgBox("A maximum of 10 tests per series can be loaded for reporting")
                 End If
             Else
-                MsgBox("The directory " & lanrozo & "\" & TestName & " ID_" & AutoID & " does not exist" & vbCrLf & "Please ensure the Series Name and Test Date are correct")
+                MsgBox("The directory " & DataFolder & "\" & TestName & " ID_" & AutoID & " does not exist" & vbCrLf & "Please ensure the Series Name and Test Date are correct")
             End If
 
         Catch ex As Exception

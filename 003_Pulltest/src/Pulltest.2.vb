@@ -53,19 +53,19 @@ Partial Public Class Pulltest
         ' VB's = treats Nothing as equal to "", so a missing registry value also falls back to My
         ' Documents.
         If cdocs = "" Then
-            lanrozo = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Velvovo\Pulltest\datafiles"
+            DataFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Velvovo\Pulltest\datafiles"
             dbpath = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Velvovo\Pulltest\pulltest.mdb" 'DB name
         Else
-            lanrozo = CommonDocs & "\Velvovo\Pulltest\datafiles"
+            DataFolder = CommonDocs & "\Velvovo\Pulltest\datafiles"
             dbpath = CommonDocs & "\Velvovo\Pulltest\pulltest.mdb"
         End If
         'Create data and user files folder
-        If System.IO.Directory.Exists(lanrozo) Then
+        If System.IO.Directory.Exists(DataFolder) Then
 
         Else
             ' This also creates the Pulltest folder that holds the .mdb. The database file itself
             ' must already exist for con.Open.
-            System.IO.Directory.CreateDirectory(lanrozo)
+            System.IO.Directory.CreateDirectory(DataFolder)
         End If
         progdate = True
         TestRunning = False

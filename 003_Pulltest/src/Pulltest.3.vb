@@ -316,9 +316,9 @@ Partial Public Class Pulltest
 
         Select Case e.evt
             Case Is = StrokeReaderLib.Event.EVT_DATA
-                ' Received data is parsed only in rawStrings mode. In any other mode the data
+                ' Received data is parsed only in TEXT mode. In any other mode the data
                 ' events are ignored.
-                If AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.TEXT Then  'rawStrings=1
+                If AxStrokeReader1.DataMode = StrokeReaderLib.DataMode.TEXT Then
                     data = e.data
                     DisplayString(data)
                     ParseString(data)
@@ -421,10 +421,10 @@ Partial Public Class Pulltest
             ' AutoID, which the folder path is built from.
             NavigateRecords()
 
-            If System.IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) Then
+            If System.IO.Directory.Exists(DataFolder & "\" & TestName & " ID_" & AutoID) Then
 
             Else
-                System.IO.Directory.CreateDirectory(lanrozo & "\" & TestName & " ID_" & AutoID)
+                System.IO.Directory.CreateDirectory(DataFolder & "\" & TestName & " ID_" & AutoID)
 
             End If
 
@@ -454,10 +454,10 @@ Partial Public Class Pulltest
                 lblNav.Text = MaxRows & " of " & MaxRows
                 inc = MaxRows - 1
                 NavigateRecords()
-                If System.IO.Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) Then
+                If System.IO.Directory.Exists(DataFolder & "\" & TestName & " ID_" & AutoID) Then
 
                 Else
-                    System.IO.Directory.CreateDirectory(lanrozo & "\" & TestName & " ID_" & AutoID)
+                    System.IO.Directory.CreateDirectory(DataFolder & "\" & TestName & " ID_" & AutoID)
 
                 End If
 
@@ -527,22 +527,22 @@ Partial Public Class Pulltest
         Dim Filename As String
         Try
             ' Determine whether the data folder exists.
-            If Directory.Exists(lanrozo) Then
+            If Directory.Exists(DataFolder) Then
             Else
                 ' Try to create the data folder.
-                Directory.CreateDirectory(lanrozo)
+                Directory.CreateDirectory(DataFolder)
 
             End If
 
-            If Directory.Exists(lanrozo & "\" & TestName & " ID_" & AutoID) Then
+            If Directory.Exists(DataFolder & "\" & TestName & " ID_" & AutoID) Then
             Else
 
                 ' Try to create the test folder.
-                Directory.CreateDirectory(lanrozo & "\" & TestName & " ID_" & AutoID)
+                Directory.CreateDirectory(DataFolder & "\" & TestName & " ID_" & AutoID)
 
             End If
 
-            Filename = lanrozo & "\" & TestName & " ID_" & AutoID & "\Test" & NumTests + 1 & ".txt"
+            Filename = DataFolder & "\" & TestName & " ID_" & AutoID & "\Test" & NumTests + 1 & ".txt"
             If File.Exists(Filename) Then
 
                 ' Create or append to file
@@ -583,7 +583,7 @@ Partial Public Class Pulltest
     ''' Saves the report chart as a JPG in the series folder, named as the Word and Excel exports are.
     ''' </summary>
     Private Sub btnExportJPG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportJPG.Click, btnTimeReportPic.Click
-        Dim file As String = lanrozo & "\" & TestName & " ID_" & AutoID & "\" & TestDate & " " & TestName
+        Dim file As String = DataFolder & "\" & TestName & " ID_" & AutoID & "\" & TestDate & " " & TestName
         Try
             If sender Is btnTimeReportPic Then
                 ChartRtime.Export.SaveToJPEGFile(file & " with Time.jpg")
@@ -639,7 +639,7 @@ Partial Public Class Pulltest
 
                 ' The document is saved into the series folder made by AddNewSeries and
                 ' CheckDataFolders, and its name begins with TestDate as converted to text.
-                objWord.ActiveDocument.SaveAs(lanrozo & "\" & TestName & " ID_" & AutoID & _
+                objWord.ActiveDocument.SaveAs(DataFolder & "\" & TestName & " ID_" & AutoID & _
                     "\" & TestDate & " " & TestName & suffix)
 
             End With
@@ -651,11 +651,11 @@ Partial Public Class Pulltest
     End Sub
 
     Private Sub btnOpenFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFolder.Click, Button7.Click
-        System.Diagnostics.Process.Start(lanrozo & "\" & TestName & " ID_" & AutoID)
+        System.Diagnostics.Process.Start(DataFolder & "\" & TestName & " ID_" & AutoID)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        System.Diagnostics.Process.Start(lanrozo)
+        System.Diagnostics.Process.Start(DataFolder)
     End Sub
 
 

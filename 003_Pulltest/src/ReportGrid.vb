@@ -50,9 +50,9 @@ Public Class ReportGrid
             xlsApp.Visible = True
             xlsApp.UserControl = True
 
-            xlsWrk.SaveAs(lanrozo & "\" & TestName & " ID_" & AutoID & "\" & TestDate & " " & TestName)
+            xlsWrk.SaveAs(DataFolder & "\" & TestName & " ID_" & AutoID & "\" & TestDate & " " & TestName)
 
-            lblInfo.Text = "Export to Excel operation complete" & vbCrLf & "File saved in " & lanrozo & "\" & TestName & " ID_" & AutoID
+            lblInfo.Text = "Export to Excel operation complete" & vbCrLf & "File saved in " & DataFolder & "\" & TestName & " ID_" & AutoID
 
             'the following releases the com objects and clears them from memory
             releaseobject(xlsApp)

@@ -47,8 +47,8 @@ Public Class ReportGrid2
             oExcel.UserControl = True
 
             ' Make sure you release object references.
-            oBook.SaveAs(lanrozo & "\" & TestName & " ID_" & AutoID & "\" & TestDate & " " & TestName & " with Time")
-            Me.lblInfo.Text = "Export to Excel operation complete" & vbCr & vbLf & "File saved in " & lanrozo & "\" & TestName & " ID_" & AutoID
+            oBook.SaveAs(DataFolder & "\" & TestName & " ID_" & AutoID & "\" & TestDate & " " & TestName & " with Time")
+            Me.lblInfo.Text = "Export to Excel operation complete" & vbCr & vbLf & "File saved in " & DataFolder & "\" & TestName & " ID_" & AutoID
             releaseobject(oExcel)
             releaseobject(oBook)
             releaseobject(oSheet)
