@@ -5,10 +5,10 @@ namespace StrokeReaderLib
     /// COM. The event interface name list ends with a double null character.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
-    [System.Runtime.InteropServices.TypeLibType((short)34)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("StrokeReaderLib._DStrokeReaderEvents\0\0")]
     [System.Runtime.InteropServices.Guid("7E42B8C5-73BE-4806-8904-FF4080A696EC")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class StrokeReaderClass : _DStrokeReader, StrokeReader, _DStrokeReaderEvents_Event
     {
         public virtual extern event _DStrokeReaderEvents_CommEventEventHandler CommEvent;

@@ -6,7 +6,7 @@ namespace StrokeReaderLib
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("A39BFC6D-6071-4CD1-99DA-02D365BB4B80")]
-    [System.Runtime.InteropServices.TypeLibType((short)4112)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DStrokeReader
     {

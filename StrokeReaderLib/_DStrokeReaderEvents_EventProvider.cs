@@ -16,7 +16,7 @@ namespace StrokeReaderLib {
         
         private void Init() {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
-            System.Guid tmp = new System.Guid(new byte[] { 178, 127, 62, 230, 130, 83, 237, 65, 186, 82, 141, 77, 227, 27, 100, 233 });
+            System.Guid tmp = typeof(_DStrokeReaderEvents).GUID;
             m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
             m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
