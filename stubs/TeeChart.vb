@@ -202,7 +202,7 @@ Namespace AxTeeChart
                 Dim v As TeeChart.Axis = If(s.VerticalAxis = TeeChart.EVerticalAxis.aRightAxis, Axis.Right, Axis.Left)
                 Dim pts As New List(Of PointF)
                 For k As Integer = 0 To s.X.Count - 1
-                    If Finite(s.X(k)) AndAlso Finite(s.Y(k)) Then pts.Add(New PointF(Scale(s.X(k), Axis.Bottom, plot.Left, plot.Width), Scale(s.Y(k), v, plot.Bottom, -plot.Height)))
+                    If Finite(s.X(k)) AndAlso Finite(s.Y(k)) Then pts.Add(New PointF(ToPixel(s.X(k), Axis.Bottom, plot.Left, plot.Width), ToPixel(s.Y(k), v, plot.Bottom, -plot.Height)))
                 Next
                 g.SetClip(plot)
                 If pts.Count > 1 Then g.DrawLines(pen, pts.ToArray())
@@ -219,7 +219,7 @@ Namespace AxTeeChart
             Return Not Double.IsNaN(value) AndAlso Not Double.IsInfinity(value)
         End Function
 
-        Private Shared Function Scale(ByVal value As Double, ByVal a As TeeChart.Axis, ByVal start As Integer, ByVal length As Integer) As Single
+        Private Shared Function ToPixel(ByVal value As Double, ByVal a As TeeChart.Axis, ByVal start As Integer, ByVal length As Integer) As Single
             Dim span As Double = If(a.Maximum > a.Minimum, a.Maximum - a.Minimum, 1)
             Return CSng(start + (value - a.Minimum) / span * length)
         End Function
@@ -231,7 +231,7 @@ Namespace AxTeeChart
             Dim stepValue As Double = If(a.Increment > 0 AndAlso (a.Maximum - a.Minimum) / a.Increment <= 20, a.Increment, (a.Maximum - a.Minimum) / 5)
             Dim v As Double = a.Minimum
             Do
-                Dim at As Single = Scale(v, a, 0, length)
+                Dim at As Single = ToPixel(v, a, 0, length)
                 If horizontal Then g.DrawString(Format(v, "0.##"), Font, Brushes.Black, x + at - 8, y) Else g.DrawString(Format(v, "0.##"), Font, Brushes.Black, x, y - at)
                 If stepValue <= 0 OrElse v >= a.Maximum Then Exit Do
                 v = Math.Min(v + stepValue, a.Maximum)
